@@ -1,0 +1,96 @@
+Partial Friend Class frmOptions
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+    Friend WithEvents cmdCancel As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents tabcon As System.Windows.Forms.TabControl
+    Friend WithEvents tbpAbout As System.Windows.Forms.TabPage
+    Friend WithEvents tbpStart As System.Windows.Forms.TabPage
+    Friend WithEvents tbpImport As System.Windows.Forms.TabPage
+    Friend WithEvents tbpHotkey As System.Windows.Forms.TabPage
+    Friend WithEvents tbpLogs As System.Windows.Forms.TabPage
+    Friend WithEvents llbMail As System.Windows.Forms.LinkLabel
+    Friend WithEvents llbVb As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblLic As System.Windows.Forms.Label
+    Friend WithEvents lblFree As System.Windows.Forms.Label
+    Friend WithEvents lblCop As System.Windows.Forms.Label
+    Friend WithEvents lblApp As System.Windows.Forms.Label
+    Friend WithEvents picLog As System.Windows.Forms.PictureBox
+    Friend WithEvents lblUpdate As System.Windows.Forms.Label
+    Friend WithEvents chkStart As System.Windows.Forms.CheckBox
+    Friend WithEvents chkTemp As System.Windows.Forms.CheckBox
+    Friend WithEvents lblWhen As System.Windows.Forms.Label
+    Friend WithEvents ToolTipHelp As System.Windows.Forms.ToolTip
+    Friend WithEvents lvwMenu As System.Windows.Forms.ListView
+    Friend WithEvents chdMenu As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblShutdown As System.Windows.Forms.Label
+    Friend WithEvents chkHelp As System.Windows.Forms.CheckBox
+    Friend WithEvents tbpMail As System.Windows.Forms.TabPage
+    Friend WithEvents tbpScreen As System.Windows.Forms.TabPage
+    Friend WithEvents lblMenu As System.Windows.Forms.Label
+    Friend WithEvents bgwDownload As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lvwLogs As System.Windows.Forms.ListView
+    Friend WithEvents chdLog As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lblAccount As System.Windows.Forms.Label
+    Friend WithEvents nudPort As System.Windows.Forms.NumericUpDown
+    Public WithEvents txtPassword As System.Windows.Forms.TextBox
+    Public WithEvents txtUsername As System.Windows.Forms.TextBox
+    Public WithEvents txtHost As System.Windows.Forms.TextBox
+    Friend WithEvents lblHost As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Public WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblAuthorization As System.Windows.Forms.Label
+    Public WithEvents cboResolution As System.Windows.Forms.ComboBox
+    Public WithEvents lblResolution As System.Windows.Forms.Label
+    Public WithEvents lblStart As System.Windows.Forms.Label
+    Public WithEvents lblCalc As System.Windows.Forms.Label
+    Public WithEvents lblHotkey As System.Windows.Forms.Label
+    Public WithEvents lblStartKey As System.Windows.Forms.Label
+    Public WithEvents lblStartHot As System.Windows.Forms.Label
+    Public WithEvents lblCalcKey As System.Windows.Forms.Label
+    Public WithEvents lblCalcHot As System.Windows.Forms.Label
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Public WithEvents lblAlarmKey As System.Windows.Forms.Label
+    Public WithEvents lblAlarmHot As System.Windows.Forms.Label
+    Public WithEvents lblAlarm As System.Windows.Forms.Label
+    Friend WithEvents ListBox3 As System.Windows.Forms.ListBox
+    Public WithEvents lblImport As System.Windows.Forms.Label
+    Friend WithEvents cboImport As System.Windows.Forms.ComboBox
+    Public WithEvents btnImport As System.Windows.Forms.Button
+    Friend WithEvents timImport As System.Windows.Forms.Timer
+    Public WithEvents btnExport As System.Windows.Forms.Button
+    Public WithEvents lblExport As System.Windows.Forms.Label
+    Public WithEvents lblSelResolution As System.Windows.Forms.Label
+    Friend WithEvents lvwResolut As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Public WithEvents btnAdd As System.Windows.Forms.Button
+    Public WithEvents cboRefresh As System.Windows.Forms.ComboBox
+    Public WithEvents lblRefresh As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents btnRemove As System.Windows.Forms.Button
+    Public WithEvents btnChange As System.Windows.Forms.Button
+    Public WithEvents txtEmail As System.Windows.Forms.TextBox
+    Friend WithEvents tbpFTP As System.Windows.Forms.TabPage
+    Public WithEvents lblFTP As System.Windows.Forms.Label
+    Friend WithEvents lblFTPpath As System.Windows.Forms.Label
+    Friend WithEvents lblPort As System.Windows.Forms.Label
+    Friend WithEvents nudFTPport As System.Windows.Forms.NumericUpDown
+    Friend WithEvents mtbPass As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblType As System.Windows.Forms.Label
+    Friend WithEvents cboType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPassword As System.Windows.Forms.Label
+    Friend WithEvents lblUserName As System.Windows.Forms.Label
+    Friend WithEvents txtUser As System.Windows.Forms.TextBox
+    Friend WithEvents lblServer As System.Windows.Forms.Label
+#End Region
+
+End Class
