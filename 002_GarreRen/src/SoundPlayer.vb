@@ -101,9 +101,9 @@ Public Class SoundPlayer
             Dim sRet As String
             ' The buffer is filled with nulls so the reply ends at the first null. If nothing was
             ' written, the result is "" and the length is 0. A reply of "12345" gives 12345.
-            sRet = StrDup(255, Chr$(0))
+            sRet = StrDup(255, Chr(0))
             nRet = MciSendString("Status " & MultiPlayID & " length", sRet, 255, 0)
-            nPos = InStr(sRet, Chr$(0))
+            nPos = InStr(sRet, Chr(0))
             sRet = Left$(sRet, nPos - 1)
             If IsNumeric(sRet) Then nLen = Val(sRet)
             SoundLength = nLen
@@ -115,9 +115,9 @@ Public Class SoundPlayer
             Dim nRet As Integer
             Dim nLen As Integer
             Dim sRet As String
-            sRet = StrDup(255, Chr$(0))
+            sRet = StrDup(255, Chr(0))
             nRet = MciSendString("Status " & MultiPlayID & " position", sRet, 255, 0)
-            nPos = InStr(sRet, Chr$(0))
+            nPos = InStr(sRet, Chr(0))
             sRet = Left$(sRet, nPos - 1)
             If IsNumeric(sRet) Then nLen = Val(sRet)
             SoundPosition = nLen
@@ -130,9 +130,9 @@ Public Class SoundPlayer
             Dim nRet As Integer
             Dim sRet As String
             Dim sStatus As String
-            sRet = StrDup(255, Chr$(0))
+            sRet = StrDup(255, Chr(0))
             nRet = MciSendString("Status " & MultiPlayID & " mode", sRet, 255, 0)
-            nPos = InStr(sRet, Chr$(0))
+            nPos = InStr(sRet, Chr(0))
             ' This is empty when MCI wrote nothing to the buffer.
             sStatus = Left$(sRet, nPos - 1)
             SoundStatus = sStatus

@@ -63,7 +63,7 @@ Public Class clsOldMail
             Message.Subject = Value
         End Set
     End Property
-    Public WriteOnly Property Body(ByVal Html As Boolean) As String
+    Default Public WriteOnly Property Body(ByVal Html As Boolean) As String
         Set(ByVal Value As String)
             Message.BodyFormat = IIf(Html, Web.Mail.MailFormat.Html, Web.Mail.MailFormat.Text)
             Message.Body = Value

@@ -267,7 +267,7 @@ Partial Class frmOptions
                 "In selected folder file already exists."), "SeltaVik menu export", MessageBoxButtons.OK, _
                 MessageBoxIcon.Information) : Exit Sub
 
-            FileCopy(datCesta & User & "progs.sxml", zipName)
+            FileCopy(datCesta & UCase(User) & "progs.sxml", zipName)
             btnExport.Enabled = False
         End With
     End Sub
@@ -292,7 +292,7 @@ Partial Class frmOptions
                 .Add(" 6.  " & IIf(bLge, "Z tlačítkové lišty TotalCommanderu", "From ButtonBar from TotalCommander"))
         End With
         btnImport.Enabled = False
-        btnExport.Enabled = IsFile(datCesta & User & "progs.sxml")
+        btnExport.Enabled = IsFile(datCesta & UCase(User) & "progs.sxml")
         cbxActivation.SelectedIndex = drOpt.itemactivation
 
     End Sub

@@ -187,9 +187,9 @@ Partial Class frmOptions
         lvwResolut.Items.Add(lvwItem)
         lvwItem.EnsureVisible()
         lvwItem.Selected = True
-        ' Item 3 of lvwMenu is checked when the first entry is added and unchecked when the list
-        ' empties, keeping it in step with the list being non-empty.
-        If lvwResolut.Items.Count = 1 Then lvwMenu.Items.Item(3).Checked = True
+        ' Item 4 of lvwMenu, the resolution entry, is checked when the first entry is added and
+        ' unchecked when the list empties, keeping it in step with the list being non-empty.
+        If lvwResolut.Items.Count = 1 Then lvwMenu.Items.Item(4).Checked = True
     End Sub
 
     Private Sub lvwResolut_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvwResolut.SelectedIndexChanged
@@ -205,7 +205,7 @@ Partial Class frmOptions
 
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
         lvwResolut.SelectedItems.Item(0).Remove()
-        If lvwResolut.Items.Count = 0 Then lvwMenu.Items.Item(3).Checked = False
+        If lvwResolut.Items.Count = 0 Then lvwMenu.Items.Item(4).Checked = False
     End Sub
 
     Private Sub btnChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChange.Click
@@ -303,6 +303,4 @@ Partial Class frmOptions
             End If
         End Function
     End Class
-
-    Public Delegate Sub SetTextCallback(ByVal TextControl As Control, ByVal sText As String)
 End Class

@@ -30,7 +30,7 @@ Partial Friend Class frmOptions
     ''' buffer and returns the count copied, without the terminating null, so the caller cuts the
     ''' string to that length.
     ''' </summary>
-    Private Declare Ansi Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
+    Private Declare Ansi Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
     ''' <summary>
     ''' Passing Nothing as lpString deletes the key, and Nothing as lpKeyName deletes the whole
     ''' section. A zero return means the write failed.

@@ -58,7 +58,7 @@ Module modStart
     Public Function GetName(ByVal dPath As String, Optional ByVal dExtension As Boolean = True) As String
         If dPath = "" Then Return ""
         dPath = StringRemoveQuotationMarks(dPath)
-        Dim saPath() As String = Split(dPath, "\".ToCharArray)
+        Dim saPath() As String = dPath.Split("\/".ToCharArray)
         GetName = saPath(UBound(saPath))
         If Not dExtension Then GetName = Left(GetName, GetName.LastIndexOf(".".ToCharArray))
     End Function
@@ -66,8 +66,8 @@ Module modStart
     Public Function GetFolder(ByVal dPath As String) As String
         If dPath = "" Then Return ""
         dPath = StringRemoveQuotationMarks(dPath)
-        If dPath.LastIndexOf("\") = -1 Then Return ""
-        Return Left(dPath, dPath.LastIndexOf("\"))
+        If dPath.LastIndexOfAny("\/".ToCharArray) = -1 Then Return ""
+        Return Left(dPath, dPath.LastIndexOfAny("\/".ToCharArray))
     End Function
 
     Public Function GetArguments(ByVal FullName As String) As String
@@ -80,9 +80,9 @@ Module modStart
             If Len(GetArguments) > 0 Then GetArguments = GetArguments.Substring(1, GetArguments.Length - 1)
             Return GetArguments
         Else
-            iIndex = FullName.IndexOf("/")
+            iIndex = FullName.IndexOf(" /")
             If iIndex <> -1 Then
-                Return FullName.Substring(iIndex, FullName.Length - iIndex)
+                Return FullName.Substring(iIndex + 1, FullName.Length - iIndex - 1)
             Else
                 Return ""
             End If
@@ -242,8 +242,8 @@ Module modStart
         If index <> -1 Then Text = Text.Substring(0, index)
         index = Text.IndexOf("//")
         If index = -1 Then
-            index = Text.IndexOf("/")
-            If index <> -1 Then Text = Text.Substring(0, index - 1)
+            index = Text.IndexOf(" /")
+            If index <> -1 Then Text = Text.Substring(0, index)
         End If
         Return Text
     End Function

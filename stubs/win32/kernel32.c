@@ -111,27 +111,27 @@ int GetLocaleInfoA(unsigned locale, unsigned type, char *buf, int size)
 static char *atom_name[ATOMS];
 static int atom_count[ATOMS];
 
-unsigned short GlobalAddAtomA(const char *name)
+unsigned GlobalAddAtomA(const char *name)
 {
     int i, free_slot = -1;
     if (name == NULL || *name == 0) return 0;
     for (i = 0; i < ATOMS; i++) {
         if (atom_name[i] && strcasecmp(atom_name[i], name) == 0) {
             atom_count[i]++;
-            return (unsigned short)(0xC000 + i);
+            return 0xC000 + i;
         }
         if (!atom_name[i] && free_slot < 0) free_slot = i;
     }
     if (free_slot < 0) return 0;
     atom_name[free_slot] = strdup(name);
     atom_count[free_slot] = 1;
-    return (unsigned short)(0xC000 + free_slot);
+    return 0xC000 + free_slot;
 }
 
 /* Returns 0 when the atom was released, the atom itself when it is unknown. */
-unsigned short GlobalDeleteAtom(unsigned short atom)
+unsigned GlobalDeleteAtom(unsigned atom)
 {
-    int i = atom - 0xC000;
+    int i = (int)atom - 0xC000;
     if (i < 0 || i >= ATOMS || !atom_name[i]) return atom;
     if (--atom_count[i] == 0) {
         free(atom_name[i]);
