@@ -17,6 +17,7 @@ if [ "$1" = test ]; then
   scratch=$(mktemp -d)
   trap 'rm -rf "$scratch"' EXIT
   # A scratch TMPDIR keeps ClearTemp and the tests away from this machine's own /tmp.
-  export MONO_IOMAP=all TMPDIR="$scratch" PATH="$PWD/stubs/bin:$PATH" LD_LIBRARY_PATH="$PWD/bin"
-  xvfb-run -a mono "$runner" Tests/bin/Tests.dll -noshadow
+  mkdir -p "$scratch/home"
+  export MONO_IOMAP=all TMPDIR="$scratch" HOME="$scratch/home" PATH="$PWD/stubs/bin:$PATH" LD_LIBRARY_PATH="$PWD/bin"
+  timeout 1500 xvfb-run -a mono "$runner" Tests/bin/Tests.dll -noshadow
 fi

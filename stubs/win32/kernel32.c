@@ -28,13 +28,23 @@ static char *trim(char *s)
     return s;
 }
 
+/* A Windows path as this machine opens it: "\\" separates folders as "/" does. */
+static FILE *open_windows_path(const char *path, const char *mode)
+{
+    char unix_path[4096], *p;
+    snprintf(unix_path, sizeof unix_path, "%s", path);
+    for (p = unix_path; *p; p++)
+        if (*p == '\\') *p = '/';
+    return fopen(unix_path, mode);
+}
+
 /* An INI reader: sections and keys are found without regard to case; a NULL key gives every
  * key name of the section, each followed by a NUL; the default is given when the file or the
  * key is missing. At most size - 1 characters are copied, and their count is returned. */
 unsigned GetPrivateProfileStringA(const char *section, const char *key, const char *deflt,
                                   char *buf, unsigned size, const char *file)
 {
-    FILE *f = file ? fopen(file, "r") : NULL;
+    FILE *f = file ? open_windows_path(file, "r") : NULL;
     char line[4096], *names = NULL;
     size_t used = 0;
     int inside = 0;

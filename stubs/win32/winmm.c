@@ -30,7 +30,12 @@ static double now_ms(void)
 /* The length in milliseconds of a RIFF WAVE file: data size * 1000 / byte rate; -1 if none. */
 static long wav_length(const char *path)
 {
-    FILE *f = fopen(path, "rb");
+    char unix_path[1024], *p;
+    FILE *f;
+    snprintf(unix_path, sizeof unix_path, "%s", path);
+    for (p = unix_path; *p; p++)
+        if (*p == '\\') *p = '/';
+    f = fopen(unix_path, "rb");
     unsigned char h[12], c[8];
     unsigned long rate = 0;
     long ms = -1;
