@@ -29,6 +29,8 @@ Friend Module SeltaVikRun
         modStart.setProg = New setProgs
         modStart.ShutdownComboBox = New ComboBox
         If prepare IsNot Nothing Then prepare(folder)
+        If Not File.Exists(Path.Combine(folder, "options.xml")) Then WriteOptions(folder, Sub(row)
+                                                                                          End Sub)
         modStart.setOpt = New setOptions
         frmMain.Show()
         Pump(300)
@@ -36,12 +38,14 @@ Friend Module SeltaVikRun
     End Function
 
     ''' <summary>
-    ''' Writes options.xml as SeltaVik does, with the row of this user set by the caller.
+    ''' Writes options.xml as SeltaVik does, with the row of this user set by the caller (the
+    ''' first-run help already seen).
     ''' </summary>
     Public Sub WriteOptions(ByVal folder As String, ByVal setRow As Action(Of setOptions.tabOptionsRow))
         Dim options As New setOptions
         drOpt = options.tabOptions.NewtabOptionsRow
         drOpt.user = User
+        drOpt.firsthelp = False
         setRow(drOpt)
         options.tabOptions.AddtabOptionsRow(drOpt)
         options.WriteXml(Path.Combine(folder, "options.xml"))
@@ -52,6 +56,7 @@ Friend Module SeltaVikRun
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
+        If GarreRen.My.MyProject.Forms.m_frmMain IsNot Nothing Then GarreRen.My.MyProject.Forms.m_frmMain.Dispose()
         Pump(100)
     End Sub
 
@@ -165,7 +170,7 @@ End Class
 ''' <summary>
 ''' Answers the modal dialogs that the code under test opens, in order, from a timer of the test's
 ''' own thread, so that no test waits on one. An answer is the text of the button to press, for a
-''' file dialog "Open|/path/of/file", several buttons of one dialog "A+B", or "Close" to close it.
+''' file dialog "Open|/path/of/file", for a folder dialog "OK|>subfolder" (of the folder shown, else of the desktop), several buttons of one dialog "A+B", or "Close" to close it.
 ''' Texts keeps the title and the texts of the controls of each dialog answered.
 ''' </summary>
 Friend Class DialogAnswers
@@ -189,12 +194,20 @@ Friend Class DialogAnswers
             If Not f.Modal Or Answered.Contains(f) Or Answers.Count = 0 Then Continue For
             Dim parts() As String = Answers.Dequeue.Split("|"c)
             Answered.Add(f)
-            Texts.Add(f.Text & " " & String.Join(" ", All(f).Select(Function(c) c.Text)))
+            Dim message = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Texts.Add(f.Text & " " & If(message IsNot Nothing, message.GetValue(f) & " ", "") & String.Join(" ", All(f).Select(Function(c) c.Text)))
             If parts(0) = "Close" Then f.Close() : Exit Sub
-            If parts.Length > 1 Then
+            If parts.Length > 1 AndAlso parts(1).StartsWith(">") Then
+                Dim tree As TreeView = All(f).OfType(Of TreeView).First
+                Dim node As TreeNode = If(tree.SelectedNode, tree.Nodes(0))
+                node.Expand()
+                Pump(300)
+                tree.SelectedNode = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = parts(1).Substring(1))
+            ElseIf parts.Length > 1 Then
                 All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = parts(1)
             End If
             For Each button As String In parts(0).Split("+"c)
+                Pump(300)
                 All(f).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
             Next
             Exit Sub

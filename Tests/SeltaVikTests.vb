@@ -177,26 +177,24 @@ Public Class SeltaVikTests
         menu.tableProgs.AddtableProgsRow("Chess", "/usr/games/chess", False, False, "", menu.tableTheme.AddtableThemeRow("Games", "gamepad", True, False, -1296))
         menu.WriteXml(other)
         Dim key As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\Viewer" & Guid.NewGuid.ToString("N")
-        Dim cwd As String = Environment.CurrentDirectory
         Try
             Dim folder As String = Install(Sub(f)
                                                File.WriteAllText(Path.Combine(f, "SeltaVik.ini"), "[Program]" & vbLf & "Editor=/usr/bin/editor" & vbLf & "Shell=/bin/sh" & vbLf)
                                                File.WriteAllText(Path.Combine(f, "viewer.exe"), "")
                                                GarreRen.clsNGSRegistry.CreateValue(4, key, "DisplayIcon", """" & Path.Combine(f, "viewer.exe") & """,0")
-                                               Directory.CreateDirectory(Path.Combine(f, "C:", "Program Files", "wincmd"))
-                                               File.WriteAllText(Path.Combine(f, "C:", "Program Files", "wincmd", "Default.bar"), "[Buttonbar]" & vbLf & "Buttoncount=2" & vbLf & "button1=/bin/ls" & vbLf & "button2=/bin/cat" & vbLf)
-                                               Environment.CurrentDirectory = f
+                                               File.WriteAllText(Path.Combine(f, "Default.bar"), "[Buttonbar]" & vbLf & "Buttoncount=2" & vbLf & "button1=/bin/ls" & vbLf & "button2=/bin/cat" & vbLf)
                                                WriteMenu(f, Sub(m) m.tableTheme.AddtableThemeRow("Mine", "favourites", True, False, -1296))
                                            End Sub)
             frmOptions.Show()
-            For Each n As String In {"1", "3", "4", "5", "6", "2"}
+            frmOptions.tabcon.SelectedTab = frmOptions.tbpImport
+            For Each n As String In {"2", "1", "3", "4", "5", "6"}
                 frmOptions.cboImport.SelectedIndex = frmOptions.cboImport.Items.Cast(Of String).ToList.FindIndex(Function(t) t.StartsWith(" " & n & "."))
-                Using answers As New DialogAnswers("Open|" & other)
+                Using answers As New DialogAnswers("Open|" & If(n = "6", Path.Combine(folder, "Default.bar"), other))
                     frmOptions.btnImport.PerformClick()
                 End Using
             Next
             Dim items = Function(theme As String) Columns.Single(Function(c) c.Columns(0).Text = theme).Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray
-            Assert.Equal({"Editor", "Shell"}, items("SeltaVik"))
+            Assert.Equal({"editor", "sh"}, items("SeltaVik"))
             Assert.Equal({"Notes"}, items("Desktop"))
             Assert.Equal({"Browser"}, items("Quicklaunch"))
             Assert.Equal({"viewer"}, items("Instaled"))
@@ -210,7 +208,6 @@ Public Class SeltaVikTests
             frmOptions.cmdSave.PerformClick()
             Assert.All(Columns, Sub(c) Assert.Equal(ItemActivation.TwoClick, c.Activation))
         Finally
-            Environment.CurrentDirectory = cwd
             GarreRen.clsNGSRegistry.DeleteRegKey(4, key)
             File.Delete(Path.Combine(desktop, UCase(User) & "progs.sxml"))
             Finish()
@@ -225,6 +222,7 @@ Public Class SeltaVikTests
             Try
                 Install()
                 frmOptions.Show()
+                frmOptions.tabcon.SelectedTab = frmOptions.tbpFTP
                 frmOptions.txtFTP.Text = "127.0.0.1"
                 frmOptions.txtUser.Text = "tester"
                 frmOptions.mtbPass.Text = "secret"
@@ -232,11 +230,13 @@ Public Class SeltaVikTests
                 frmOptions.txtFTPpath.Text = "127.0.0.1\nothere"
                 Using answers As New DialogAnswers("OK")
                     frmOptions.btnTest.PerformClick()
+                    Assert.Contains("nothere", answers.Texts.Single)
                 End Using
                 frmOptions.txtFTPpath.Text = "127.0.0.1/data"
                 frmOptions.mtbEncrypt.Text = "key"
                 Using answers As New DialogAnswers("OK")
                     frmOptions.btnTest.PerformClick()
+                    Assert.Contains("successful", answers.Texts.Single)
                 End Using
                 frmOptions.cmdSave.PerformClick()
                 Dim enc As New StringEncryption("")
@@ -255,6 +255,7 @@ Public Class SeltaVikTests
         Try
             Install()
             frmOptions.Show()
+            frmOptions.tabcon.SelectedTab = frmOptions.tbpScreen
             Assert.Equal({"800x600", "1024x768", "1280x1024", "1920x1080"}, frmOptions.cboResolution.Items.Cast(Of String))
             For Each mode As String In {"1280x1024x75", "800x600x60"}
                 frmOptions.cboResolution.SelectedItem = mode.Substring(0, mode.LastIndexOf("x"c))
@@ -317,9 +318,14 @@ Public Class SeltaVikTests
                 Raise(frmOptions.lblUpdate, "OnClick", EventArgs.Empty)
                 Assert.True(WaitFor(Function() frmOptions.lblUpdate.Tag.ToString = "install"), frmOptions.lblUpdate.Text)
                 Assert.Equal(New FileInfo(Path.Combine(web, "programs", "InstSeltaVik.exe")).Length, New FileInfo(Path.Combine(folder, "InstSeltaVik.exe")).Length)
-                Environment.SetEnvironmentVariable("TMPDIR", NewFolder("Temp"))
-                Raise(frmOptions.lblUpdate, "OnClick", EventArgs.Empty)
-                Assert.True(frmOptions.IsDisposed)
+                Dim temp As String = Path.Combine(NewFolder("t"), "Temp")
+                Directory.CreateDirectory(temp)
+                File.WriteAllText(Path.Combine(temp, "junk.txt"), "junk")
+                Environment.SetEnvironmentVariable("TMPDIR", temp)
+                Dim options As GarreRen.frmOptions = frmOptions
+                Raise(options.lblUpdate, "OnClick", EventArgs.Empty)
+                Assert.True(options.IsDisposed)
+                Assert.True(WaitFor(Function() Not File.Exists(Path.Combine(temp, "junk.txt"))), "the new version's installer ran")
             Finally
                 WebPage = oldPage
                 Environment.SetEnvironmentVariable("TMPDIR", oldTemp)
@@ -354,10 +360,12 @@ Public Class SeltaVikTests
                 Assert.True(File.Exists(remote))
                 Assert.NotEqual("version 1", File.ReadAllText(remote))
                 Assert.Equal("synchronized", item.Text)
-                Using answers As New DialogAnswers("Make New Folder+OK")
+                Dim moved As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.Desktop, "moved" & Guid.NewGuid.ToString("N"))
+                Directory.CreateDirectory(moved)
+                Using answers As New DialogAnswers("OK|>" & Path.GetFileName(moved))
                     frmSynch.smiRename.PerformClick()
                 End Using
-                Assert.NotEqual(doc, item.ToolTipText)
+                Assert.Equal(Path.Combine(moved, "doc.txt"), item.ToolTipText.Replace("\", "/"))
                 frmSynch.tsbConnect.PerformClick()
                 Assert.Equal("older", item.Text)
                 frmSynch.tsbDownload.PerformClick()
@@ -383,18 +391,20 @@ Public Class SeltaVikTests
             Dim sleeper As Process = Process.Start("sleep", "60")
             frmMain.EndProgram(New frmProcess With {.ProcessID = sleeper.Id})
             Assert.True(sleeper.WaitForExit(5000))
+            Dim calls As Integer
             For Each mode As Integer In {0, 0, 2, 3, 4}
                 drOpt.shutdown = mode
                 frmMain.smiShutdownSystem.PerformClick()
-                If mode = 0 Then Assert.Equal(If(File.Exists(log), "Shutdown system", "Abort shutdown"), frmMain.smiShutdownSystem.Text)
-                WaitFor(Function() File.Exists(log))
+                calls += 1
+                If calls < 3 Then Assert.Equal(If(calls = 1, "Abort shutdown", "Shutdown system"), frmMain.smiShutdownSystem.Text)
+                Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = calls))
             Next
-            Assert.True(WaitFor(Function() File.ReadAllLines(log).Length = 5))
             Dim lines() As String = File.ReadAllLines(log)
             Assert.StartsWith("-s -c ", lines(0))
             Assert.Equal({"-a", "-h", "-r", "-l"}, lines.Skip(1))
-            frmMain.smiExit.PerformClick()
-            Assert.True(frmMain.IsDisposed Or Not frmMain.Visible)
+            Dim main As GarreRen.frmMain = frmMain
+            main.smiExit.PerformClick()
+            Assert.True(main.IsDisposed)
             Assert.True(File.Exists(Path.Combine(folder, "options.xml")))
             Assert.Equal({0, 0, 0}, AtomIds.Skip(1))
         Finally
