@@ -8,7 +8,7 @@ mkdir -p bin
 for c in stubs/win32/*.c; do
   [ -e "$c" ] && gcc -shared -fPIC -O2 -Wall -o "bin/lib$(basename "$c" .c).so" "$c"
 done
-for p in 001_ClearTemp/src/ClearTemp.vbproj 002_GarreRen/src/GarreRen.vbproj; do
+for p in 001_ClearTemp/src/ClearTemp.vbproj 002_GarreRen/src/GarreRen.vbproj 003_OdebratorSpace/src/OdebratorSpace.vbproj; do
   dotnet build -nologo -v q "$p"
 done
 if [ "$1" = test ]; then

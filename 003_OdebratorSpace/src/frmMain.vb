@@ -62,7 +62,7 @@ Public Class frmMain
             nResult = GetTempPath(255, TempPath)
             TempPath = Strings.Left(TempPath, nResult)
             ' create a temp file in the temp folder
-            TempFile = TempPath & IIf(Strings.Right(TempPath, 1) = "\", "", "\") & GetName(Application.ExecutablePath)
+            TempFile = TempPath & IIf(Strings.Right(TempPath, 1) = "\" Or Strings.Right(TempPath, 1) = "/", "", "\") & GetName(Application.ExecutablePath)
             If KillFile(TempFile) = False Then End
             FileCopy(Application.ExecutablePath, TempFile)
             Dim NewProcess As New Process
@@ -174,8 +174,9 @@ Public Class frmMain
             lblFolderFree.Visible = False
             lblFolderNeed.Visible = False
         Else
-            ' The backup target defaults to the root of defDir's drive: D:\Prog gives D:\.
-            txtFolder.Text = Strings.Left(defDir, 1) & ":\"
+            ' The backup target defaults to the root of defDir's drive: D:\Prog gives D:\, /opt/Prog
+            ' gives /.
+            txtFolder.Text = IO.Path.GetPathRoot(defDir)
             freeByte = (New System.IO.DriveInfo(txtFolder.Text)).TotalFreeSpace
             ' Checking and then unchecking raises CheckedChanged, which disables the folder
             ' controls. The designer starts unchecked, so assigning False alone would raise
@@ -202,8 +203,9 @@ Public Class frmMain
         getSFPath = IIf(sfFile.Destination = "", getSFPath, sfFile.Destination)
         getSFPath = getSFPath & IIf(sfFile.Folder = "", "", "\" & sfFile.Folder)
     End Function
-    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' The launching instance closes as soon as it is shown; Konec = 1 skips the quit question.
+    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.VisibleChanged
+        ' The launching instance closes as soon as it is shown, or hidden by Load where no
+        ' activation follows; Konec = 1 skips the quit question.
         If Unload = True Then Konec = 1 : Me.Close()
     End Sub
     ''' <summary>
@@ -347,25 +349,25 @@ Public Class frmMain
         Return True
     End Function
     ''' <summary>
-    ''' Returns the part after the last backslash. With dExtension False the name must contain a
+    ''' Returns the part after the last backslash or slash. With dExtension False the name must contain a
     ''' dot, e.g. C:\A\data.mdb gives "data".
     ''' </summary>
     Public Function GetName(ByVal dPath As String, Optional ByVal dExtension As Boolean = True) As String
         If dPath = "" Then Return ""
         Dim Akt As String()
         GetName = ""
-        Akt = Split(dPath, "\")
+        Akt = dPath.Split("\/".ToCharArray)
         GetName = Akt(UBound(Akt))
         If Not dExtension Then GetName = Strings.Left(GetName, GetName.LastIndexOf("."))
     End Function
     ''' <summary>
-    ''' C:\A\b.exe gives C:\A; a path without a backslash gives "".
+    ''' C:\A\b.exe gives C:\A, /a/b gives /a; a path without a backslash or slash gives "".
     ''' </summary>
     Public Function GetFolder(ByVal dPath As String) As String
         If dPath = "" Then Return ""
         GetFolder = ""
-        If dPath.LastIndexOf("\") = -1 Then Exit Function
-        GetFolder = Strings.Left(dPath, dPath.LastIndexOf("\"))
+        If dPath.LastIndexOfAny("\/".ToCharArray) = -1 Then Exit Function
+        GetFolder = Strings.Left(dPath, dPath.LastIndexOfAny("\/".ToCharArray))
     End Function
     Private Function GetLocalLge() As String
         Dim LCode As Integer = &H400
