@@ -170,7 +170,7 @@ End Class
 ''' <summary>
 ''' Answers the modal dialogs that the code under test opens, in order, from a timer of the test's
 ''' own thread, so that no test waits on one. An answer is the text of the button to press, for a
-''' file dialog "Open|/path/of/file", for a folder dialog "OK|>subfolder" (of the folder shown, else of the desktop), several buttons of one dialog "A+B", or "Close" to close it.
+''' file dialog "Open|/path/of/file", for a folder dialog "OK|>folder>subfolder" (below the folder shown, else the first root), several buttons of one dialog "A+B", or "Close" to close it.
 ''' Texts keeps the title and the texts of the controls of each dialog answered.
 ''' </summary>
 Friend Class DialogAnswers
@@ -200,9 +200,12 @@ Friend Class DialogAnswers
             If parts.Length > 1 AndAlso parts(1).StartsWith(">") Then
                 Dim tree As TreeView = All(f).OfType(Of TreeView).First
                 Dim node As TreeNode = If(tree.SelectedNode, tree.Nodes(0))
-                node.Expand()
-                Pump(300)
-                tree.SelectedNode = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = parts(1).Substring(1))
+                For Each name As String In parts(1).Substring(1).Split(">"c)
+                    node.Expand()
+                    Pump(300)
+                    node = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = name)
+                Next
+                tree.SelectedNode = node
             ElseIf parts.Length > 1 Then
                 All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = parts(1)
             End If
