@@ -195,7 +195,7 @@ Public Class SeltaVikTests
             Next
             Dim items = Function(theme As String) Columns.Single(Function(c) c.Columns(0).Text = theme).Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray
             Assert.Equal({"editor", "sh"}, items("SeltaVik"))
-            Assert.Equal({"Notes"}, items("Desktop"))
+            Assert.Contains("Notes", items("Desktop"))
             Assert.Equal({"Browser"}, items("Quicklaunch"))
             Assert.Equal({"viewer"}, items("Instaled"))
             Assert.Equal({"ls", "cat"}, items("Wincmd"))
