@@ -19,5 +19,5 @@ if [ "$1" = test ]; then
   # A scratch TMPDIR keeps ClearTemp and the tests away from this machine's own /tmp.
   mkdir -p "$scratch/home"
   export MONO_IOMAP=all TMPDIR="$scratch" HOME="$scratch/home" PATH="$PWD/stubs/bin:$PATH" LD_LIBRARY_PATH="$PWD/bin"
-  timeout 1500 xvfb-run -a mono "$runner" Tests/bin/Tests.dll -noshadow
+  timeout 900 xvfb-run -a mono "$runner" Tests/bin/Tests.dll -noshadow
 fi

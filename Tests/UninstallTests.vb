@@ -152,7 +152,7 @@ Public Class UninstallTests
     Public Sub SharedMemory_TellsSeltaVikToExitWhenTheUserMovesOn()
         Dim wizard As Wizard = StartWizard(InstallSeltaVik())
         Dim read = Function()
-                       Using memory As MemoryMappedFile = MemoryMappedFile.OpenExisting("NORNENEX")
+                       Using memory As MemoryMappedFile = MemoryMappedFile.CreateFromFile(Path.Combine(Path.GetTempPath(), "NORNENEX"), FileMode.Open, Nothing, 1024)
                            Using view As MemoryMappedViewAccessor = memory.CreateViewAccessor()
                                Dim bytes(1023) As Byte
                                view.ReadArray(0, bytes, 0, bytes.Length)

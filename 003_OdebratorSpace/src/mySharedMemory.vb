@@ -2,7 +2,8 @@ Imports System.IO.MemoryMappedFiles
 
 ''' <summary>
 ''' A named shared memory that holds one text (UTF-16, ended by a NUL), so that another program
-''' that opens the same name reads what Put wrote.
+''' that opens the same name reads what Put wrote: the map lies over a file of that name in the
+''' temp folder, which other processes open under Mono too.
 ''' </summary>
 Public Class mySharedMemory
     Private Const Size As Integer = 1024
@@ -10,7 +11,7 @@ Public Class mySharedMemory
     Private View As MemoryMappedViewAccessor
 
     Public Sub Open(ByVal Name As String)
-        Memory = MemoryMappedFile.CreateOrOpen(Name, Size)
+        Memory = MemoryMappedFile.CreateFromFile(IO.Path.Combine(IO.Path.GetTempPath(), Name), IO.FileMode.OpenOrCreate, Nothing, Size)
         View = Memory.CreateViewAccessor()
     End Sub
 
