@@ -134,7 +134,7 @@ Module Module1
             If dPath = "" Then : Return "" : End If
             dPath = RemoveQuotationMarks(dPath)
             If dPath.LastIndexOfAny("\/".ToCharArray) = -1 Then : Return "" : End If
-            ' Returns the text before the last backslash: C:\Temp\a.txt gives C:\Temp, and
+            ' Returns the text before the last backslash or slash: C:\Temp\a.txt gives C:\Temp, and
             ' C:\a.txt gives C:.
             Return Left(dPath, dPath.LastIndexOfAny("\/".ToCharArray))
         End Function
