@@ -349,8 +349,8 @@ Public Class frmMain
         Return True
     End Function
     ''' <summary>
-    ''' Returns the part after the last backslash or slash. With dExtension False the name must contain a
-    ''' dot, e.g. C:\A\data.mdb gives "data".
+    ''' Returns the part after the last backslash or slash. With dExtension False the name must
+    ''' contain a dot, e.g. C:\A\data.mdb gives "data".
     ''' </summary>
     Public Function GetName(ByVal dPath As String, Optional ByVal dExtension As Boolean = True) As String
         If dPath = "" Then Return ""
