@@ -221,12 +221,6 @@ Friend Class DialogAnswers
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
     End Function
 
-    Public ReadOnly Property Left As Integer
-        Get
-            Return Answers.Count
-        End Get
-    End Property
-
     Public Sub Dispose() Implements IDisposable.Dispose
         Clock.Dispose()
     End Sub
