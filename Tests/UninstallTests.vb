@@ -23,7 +23,7 @@ Public Class UninstallTests
         For Each f As String In {"SeltaVik.exe", "ClearTemp.exe", "Uninstall.exe", "FluentFTP.dll", "System.Resources.Extensions.dll"}
             File.Copy(Path.Combine(bin, f), Path.Combine(folder, f))
         Next
-        For Each f As String In {"ROOTprogs.sxml", "options.xml", "logs.xml"}
+        For Each f As String In {"ROOTprogs.sxml", "my2progs.sxml", "options.xml", "logs.xml"}
             File.WriteAllText(Path.Combine(folder, f), "<data />")
         Next
         Registry.CreateValue(4, UninstallKey, "DisplayName", "SeltaVik")
@@ -96,7 +96,7 @@ Public Class UninstallTests
             wizard.btnNext.PerformClick()
             Assert.Same(wizard.tbpOptions, wizard.TabControl.SelectedTab)
             Assert.Contains("ROOTprogs.sxml", wizard.lblFolder.Text)
-            Assert.Equal("Space required: 8B", wizard.lblFolderNeed.Text)
+            Assert.Equal("Space required: 16B", wizard.lblFolderNeed.Text)
             Assert.Equal("Uninstall", wizard.btnNext.Text)
         Finally
             Using answers As New DialogAnswers("Yes")
@@ -121,17 +121,37 @@ Public Class UninstallTests
         wizard.btnNext.PerformClick()
         Assert.True(WaitFor(Function() wizard.btnNext.Enabled), wizard.txtInstall.Text)
         Assert.Equal("<data />", File.ReadAllText(Path.Combine(backup, "ROOTprogs.sxml")))
+        Assert.Equal("<data />", File.ReadAllText(Path.Combine(backup, "my2progs.sxml")))
         Assert.False(Directory.Exists(Path.GetDirectoryName(folder)), "the folders are gone")
-        Assert.False(File.Exists(Path.Combine(My.Computer.FileSystem.SpecialDirectories.Desktop, "SeltaVik.lnk")))
-        Assert.False(Registry.DoesRegKeyExist(4, UninstallKey))
-        Assert.False(Registry.DoesRegKeyExist(0, ".sxml"))
-        Assert.False(Registry.DoesRegKeyExist(0, "SeltaVik"))
-        Assert.Equal("", Registry.QueryRegValue(2, RunKey, "SeltaVik"))
+        AssertUnregistered()
         Assert.Contains("were backuped to", wizard.txtInstall.Text)
         Assert.Contains("was removed from your computer", wizard.txtInstall.Text)
         Assert.Equal(100, wizard.pgbInstall.Value)
         wizard.btnNext.PerformClick()
         Assert.True(wizard.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub Wizard_DefaultChoiceKeepsTheMenusAndRemovesTheRest()
+        Dim folder As String = InstallSeltaVik()
+        Dim wizard As Wizard = StartWizard(folder)
+        wizard.btnNext.PerformClick()
+        wizard.btnNext.PerformClick()
+        wizard.btnNext.PerformClick()
+        Assert.True(WaitFor(Function() wizard.btnNext.Enabled), wizard.txtInstall.Text)
+        Assert.Equal({"my2progs.sxml", "ROOTprogs.sxml"}, Directory.GetFiles(folder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f.ToLower))
+        AssertUnregistered()
+        Assert.Contains("Some files remain in folder", wizard.txtInstall.Text)
+        Assert.Contains("was removed from your computer", wizard.txtInstall.Text)
+        wizard.btnNext.PerformClick()
+    End Sub
+
+    Private Shared Sub AssertUnregistered()
+        Assert.False(File.Exists(Path.Combine(My.Computer.FileSystem.SpecialDirectories.Desktop, "SeltaVik.lnk")))
+        Assert.False(Registry.DoesRegKeyExist(4, UninstallKey))
+        Assert.False(Registry.DoesRegKeyExist(0, ".sxml"))
+        Assert.False(Registry.DoesRegKeyExist(0, "SeltaVik"))
+        Assert.Equal("", Registry.QueryRegValue(2, RunKey, "SeltaVik"))
     End Sub
 
     <Fact>

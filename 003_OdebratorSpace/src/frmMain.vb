@@ -336,7 +336,11 @@ Public Class frmMain
         If FInfo.Exists Then
             If FInfo.GetFiles().Length > 0 Or FInfo.GetDirectories().Length > 0 Then
                 AddText(IIf(defLge, "Některé soubory zůstaly ve složce", "Some files remain in folder") & NR & NR & FullDirPath)
-                Process.Start(FullDirPath)
+                ' Where no file manager can show the folder, the removal goes on; the box names it.
+                Try
+                    Process.Start(FullDirPath)
+                Catch ex As System.ComponentModel.Win32Exception
+                End Try
                 Return False
             Else
                 Try
