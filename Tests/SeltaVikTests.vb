@@ -193,6 +193,7 @@ Public Class SeltaVikTests
                     frmOptions.btnImport.PerformClick()
                 End Using
             Next
+            Assert.False(frmOptions.btnImport.Enabled, "Import waits for another source")
             Dim items = Function(theme As String) Columns.Single(Function(c) c.Columns(0).Text = theme).Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray
             Assert.Equal({"editor", "sh"}, items("SeltaVik"))
             Assert.Contains("Notes", items("Desktop"))
@@ -271,6 +272,9 @@ Public Class SeltaVikTests
             End Using
             Assert.Equal("1280x1024", New clsScreenRes().CurrentResolution)
             frmOptions.cmdSave.PerformClick()
+            frmOptions.Show()
+            frmOptions.cmdSave.PerformClick()
+            Assert.True(drOpt.resolution)
             Assert.Equal({"1280x1024x75"}, frmMain.smiScreen.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
         Finally
             Finish()
@@ -355,6 +359,7 @@ Public Class SeltaVikTests
                 Assert.False(setProg.tableSynch.Cast(Of setProgs.tableSynchRow).Single._auto)
                 frmSynch.tsbConnect.PerformClick()
                 Assert.Equal("newer", item.Text)
+                Assert.True(item.Checked And frmSynch.tsbUpload.Enabled)
                 frmSynch.tsbUpload.PerformClick()
                 Dim remote As String = Path.Combine(ftpRoot, "sync", "doc.txt.szjs")
                 Assert.True(File.Exists(remote))

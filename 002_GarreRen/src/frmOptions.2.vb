@@ -30,12 +30,12 @@ Partial Friend Class frmOptions
     Translate()
     sdLoadComboItems(cbxShutdown)
     loadResources()
+    loadScreen()
     loadStartup()
     loadEmail()
     loadHotkey()
     loadImport()
     loadFTP()
-    loadScreen()
     loadLogs()
   End Sub
 

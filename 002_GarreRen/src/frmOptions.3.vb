@@ -298,7 +298,7 @@ Partial Class frmOptions
     End Sub
     Private Sub cboImport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
             cboImport.SelectedIndexChanged
-        btnImport.Enabled = True
+        If cboImport.SelectedIndex > -1 Then btnImport.Enabled = True
     End Sub
     Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
 

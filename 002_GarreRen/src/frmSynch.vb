@@ -609,8 +609,8 @@ Public Class frmSynch
         lViewNew.Tag = dateFile
         lViewNew.SubItems.Add(GetName(sFile, True))
         lViewNew.SubItems.Add(If(bAuto, If(bLge, "zapnuta", "on"), If(bLge, "vypnuta", "off")))
-        lViewNew.Checked = bExists
         lvwSynch.Items.Add(lViewNew)
+        lViewNew.Checked = bExists
         Return lViewNew
     End Function
 
