@@ -12,6 +12,7 @@ Public Class RuleTests
     Public Sub SeltaVikPathParts_SplitAtEitherSeparatorAndCutSwitches()
         Assert.Equal("app", GetName("/usr/bin/app /s"))
         Assert.Equal("b", GetName("""C:\a b\b.exe"" /x", False))
+        Assert.Equal("app", GetName("/usr/bin/app", False))
         Assert.Equal("/usr/bin", GetFolder("/usr/bin/app"))
         Assert.Equal("C:\a b", GetFolder("""C:\a b\b.exe"""))
         Assert.Equal("", GetFolder("app.exe"))

@@ -128,6 +128,11 @@ Public Class SeltaVikTests
                 Assert.Equal("pa55", New StringEncryption("").Decrypt(drOpt.password))
                 Dim report As String = Path.Combine(folder, "report.txt")
                 File.WriteAllText(report, "all well")
+                Dim withdrawn As New clsOldMail With {.Sender = "me@example.com", .Recipient = "boss@example.com", .Subject = "Nothing attached", .Attachment = report, .ServerSmtp = "127.0.0.1"}
+                withdrawn.Attachment = ""
+                Assert.Equal("OK", withdrawn.Send)
+                Assert.True(WaitFor(Function() smtp.Output.Contains("Nothing attached")), smtp.Output)
+                Assert.DoesNotContain("report.txt", smtp.Output)
                 SendEMail("", "boss@example.com", "Hello boss", report)
                 Assert.True(WaitFor(Function() smtp.Output.Contains("Hello boss")), smtp.Output)
                 Assert.Contains("boss@example.com", smtp.Output)
@@ -187,7 +192,7 @@ Public Class SeltaVikTests
                                            End Sub)
             frmOptions.Show()
             frmOptions.tabcon.SelectedTab = frmOptions.tbpImport
-            For Each n As String In {"2", "1", "3", "4", "5", "6"}
+            For Each n As String In {"1", "2", "3", "4", "5", "6"}
                 frmOptions.cboImport.SelectedIndex = frmOptions.cboImport.Items.Cast(Of String).ToList.FindIndex(Function(t) t.StartsWith(" " & n & "."))
                 Using answers As New DialogAnswers("Open|" & If(n = "6", Path.Combine(folder, "Default.bar"), other))
                     frmOptions.btnImport.PerformClick()
@@ -284,8 +289,11 @@ Public Class SeltaVikTests
     <Fact>
     Public Sub OptionsLogs_MergesTheStartLogIntoLogsXml()
         Try
-            Dim folder As String = Install(Sub(f) File.WriteAllText(Path.Combine(f, "StartEnd34.log"), "Start  15.12.2026_08:00:00-xp" & vbCrLf & "End   15.12.2026_17:30:00-xp" & vbCrLf))
-            frmOptions.Show()
+            Dim folder As String = Install(Sub(f) File.WriteAllText(Path.Combine(f, "StartEnd34.log"), "Start  15.12.2026_08:00:00-xp" & vbCrLf & "Start  31.02.2026_09:00:00-xp" & vbCrLf & "End   15.12.2026_17:30:00-xp" & vbCrLf))
+            Using answers As New DialogAnswers("OK")
+                frmOptions.Show()
+                Assert.Contains("31.02.2026", answers.Texts.Single)
+            End Using
             Assert.Equal(2, frmOptions.lvwLogs.Items.Count)
             Assert.StartsWith("Start ", frmOptions.lvwLogs.Items(0).Text)
             Assert.False(File.Exists(Path.Combine(folder, "StartEnd34.log")))
@@ -388,6 +396,36 @@ Public Class SeltaVikTests
     End Sub
 
     <Fact>
+    Public Sub SynchronizationWindow_DownloadsAPlainFileAsSynchronized()
+        Dim ftpRoot As String = NewFolder("ftp")
+        Directory.CreateDirectory(Path.Combine(ftpRoot, "sync"))
+        File.WriteAllText(Path.Combine(ftpRoot, "sync", "plain.txt.szjs"), "server copy")
+        File.SetLastWriteTime(Path.Combine(ftpRoot, "sync", "plain.txt.szjs"), New Date(2025, 6, 1, 10, 0, 0))
+        Using ftp As LocalServer = FtpServer(ftpRoot)
+            Try
+                Dim plain As String = ""
+                Install(Sub(f)
+                            plain = Path.Combine(f, "plain.txt")
+                            File.WriteAllText(plain, "local copy")
+                            File.SetLastWriteTime(plain, New Date(2020, 1, 1))
+                            WriteOptions(f, Sub(row) UseFtp(row, ftp.Port, "sync"))
+                            WriteMenu(f, Sub(menu) menu.tableSynch.AddtableSynchRow(plain, False))
+                        End Sub)
+                frmSynch.Show()
+                frmSynch.tsbConnect.PerformClick()
+                Dim item As ListViewItem = frmSynch.lvwSynch.Items.Cast(Of ListViewItem).Single
+                Assert.Equal("older", item.Text)
+                frmSynch.tsbDownload.PerformClick()
+                Assert.Equal("server copy", File.ReadAllText(plain))
+                frmSynch.tsbConnect.PerformClick()
+                Assert.Equal("synchronized", item.Text)
+            Finally
+                Finish()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TrayCommands_EndAProgramShutDownInEachModeAndExit()
         Dim log As String = Path.Combine(NewFolder("sd"), "Shutdown.log")
         Environment.SetEnvironmentVariable("SHUTDOWN_LOG", log)
@@ -420,12 +458,16 @@ Public Class SeltaVikTests
 
     <Fact>
     Public Sub SoundPlayer_PlaysPausesResumesAndStopsAWav()
-        Dim wav As String = Path.Combine(NewFolder("snd"), "alarm.wav")
-        Using w As New BinaryWriter(File.Create(wav))
-            w.Write("RIFF".ToCharArray) : w.Write(36 + 16000) : w.Write("WAVEfmt ".ToCharArray)
-            w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8))
-            w.Write("data".ToCharArray) : w.Write(16000) : w.Write(New Byte(15999) {})
-        End Using
+        Dim writeWav = Function(name As String, size As Integer) As String
+                           Dim wavPath As String = Path.Combine(NewFolder("snd"), name)
+                           Using w As New BinaryWriter(File.Create(wavPath))
+                               w.Write("RIFF".ToCharArray) : w.Write(36 + size) : w.Write("WAVEfmt ".ToCharArray)
+                               w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8))
+                               w.Write("data".ToCharArray) : w.Write(size) : w.Write(New Byte(size - 1) {})
+                           End Using
+                           Return wavPath
+                       End Function
+        Dim wav As String = writeWav("alarm.wav", 16000)
         Dim player As New SoundPlayer
         Assert.True(player.SoundCardInstalled)
         player.FilePath = wav
@@ -440,6 +482,8 @@ Public Class SeltaVikTests
         Assert.Equal("playing", player.SoundStatus)
         player.SStop()
         Assert.Equal("stopped", player.SoundStatus)
+        player.FilePath = writeWav("bell.wav", 8000)
+        Assert.Equal(1000, player.SoundLength)
         player.FilePath = ""
         Assert.Equal("", player.SoundStatus)
     End Sub

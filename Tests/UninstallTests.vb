@@ -146,6 +146,22 @@ Public Class UninstallTests
         wizard.btnNext.PerformClick()
     End Sub
 
+    <Fact>
+    Public Sub Wizard_ShowsAFailedBackupInsteadOfTheRemoval()
+        Dim folder As String = InstallSeltaVik()
+        Dim missing As String = Path.Combine(NewFolder("backup"), "missing")
+        Dim wizard As Wizard = StartWizard(folder)
+        wizard.btnNext.PerformClick()
+        wizard.btnNext.PerformClick()
+        wizard.chkBackup.Checked = True
+        wizard.txtFolder.Text = missing
+        wizard.btnNext.PerformClick()
+        Assert.True(WaitFor(Function() wizard.btnNext.Enabled), wizard.txtInstall.Text)
+        Assert.Contains(missing, wizard.txtInstall.Text)
+        Assert.DoesNotContain("was removed from your computer", wizard.txtInstall.Text)
+        wizard.btnNext.PerformClick()
+    End Sub
+
     Private Shared Sub AssertUnregistered()
         Assert.False(File.Exists(Path.Combine(My.Computer.FileSystem.SpecialDirectories.Desktop, "SeltaVik.lnk")))
         Assert.False(Registry.DoesRegKeyExist(4, UninstallKey))

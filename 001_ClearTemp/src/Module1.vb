@@ -109,9 +109,9 @@ Module Module1
 
         Public Shared Function Extension(ByVal cesta As String) As String
             If cesta = "" Then : Return "" : End If
-            cesta = RemoveQuotationMarks(cesta)
-            ' The result includes the dot, so a.txt gives .txt. Without a dot LastIndexOf is -1
-            ' and the whole string is returned.
+            cesta = Name(cesta)
+            ' The result includes the dot, so a.txt gives .txt. A name without a dot has none.
+            If cesta.LastIndexOf(".") = -1 Then Return ""
             Return Right(cesta, cesta.Length - cesta.LastIndexOf("."))
         End Function
 
@@ -448,10 +448,8 @@ Module Module1
         End Sub
         Private Shared Function CheckFile(ByRef File As FileInfo) As Boolean
             If Not File.Exists Then : Return False : End If
-            ' These are exact equality tests too, so hidden system files with any other extra bit
-            ' are still listed.
-            If File.Attributes = (IO.FileAttributes.Hidden Or IO.FileAttributes.System) Or _
-                File.Attributes = (IO.FileAttributes.Hidden Or IO.FileAttributes.System Or IO.FileAttributes.Archive) Then _
+            ' Hidden system files are left out, whatever other flags they carry.
+            If (File.Attributes And (IO.FileAttributes.Hidden Or IO.FileAttributes.System)) = (IO.FileAttributes.Hidden Or IO.FileAttributes.System) Then _
                 : Return False : End If
             ' Files over 400,000,000 bytes (about 381 MiB) are never listed, so Main never deletes
             ' them.

@@ -125,6 +125,7 @@ Public Class FileEncryption
             fsOutput = New FileStream(strOutputFile, FileMode.OpenOrCreate, FileAccess.Write)
             fsOutput.SetLength(0)
         Catch ex As Exception
+            If fsInput IsNot Nothing Then fsInput.Close()
             MessageBox.Show(ex.Message, "File Encryption", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try

@@ -64,11 +64,12 @@ Public Class SoundPlayer
         End Get
         Set(ByVal value As String)
             fileName = value
-            ' Assigning "" closes the alias instead of opening a file. A new path is opened
-            ' without closing the old alias first.
+            ' Assigning "" closes the alias instead of opening a file. A new path closes the old
+            ' alias first, so that the alias is free to open it.
             If fileName = "" Then
                 MciSendString("Close " & MultiPlayID, 0, 0, 0)
             Else
+                MciSendString("Close " & MultiPlayID, 0, 0, 0)
                 ' MCI commands are split on spaces, so the short 8.3 form keeps a path containing
                 ' spaces from breaking the command. The file stays open under MultiPlayID, and
                 ' every other member must be given that same ID to reach it.

@@ -71,7 +71,7 @@ Public Class clsOldMail
     End Property
     Public WriteOnly Property Attachment() As String
         Set(ByVal Value As String)
-            If IsFile(Value) Then
+            If IsFile(Value) Or Value = "" Then
                 Message.Attachments.Clear()
                 If Value = "" Then Exit Property
                 Message.Attachments.Add(New MailAttachment(Value, MailEncoding.Base64))

@@ -240,6 +240,7 @@ Partial Friend Class frmOptions
   Private Sub bgwDownload_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwDownload.DoWork
     Dim wrReq As WebRequest
     Dim wrResp As HttpWebResponse = Nothing
+    Dim outstream As FileStream = Nothing
     Try
       wrReq = WebRequest.Create(WebText)
       wrResp = wrReq.GetResponse()
@@ -258,7 +259,7 @@ Partial Friend Class frmOptions
           WebText = "installing"
           Exit Sub
         End If
-        Dim outstream As New FileStream(download, FileMode.Append)
+        outstream = New FileStream(download, FileMode.Append)
         Dim incoming(3) As Byte, intPer, intStart As Integer
         For intStart = 0 To length - 1 Step 4
           ' Read the stream into a temporary packet
@@ -284,6 +285,10 @@ Partial Friend Class frmOptions
       stream.Close()
     Catch noFile As Exception
       WebText = ""
+      If outstream IsNot Nothing Then outstream.Close()
+    Finally
+      ' Closing the response also closes its stream, on every exit.
+      If wrResp IsNot Nothing Then wrResp.Close()
     End Try
   End Sub
 

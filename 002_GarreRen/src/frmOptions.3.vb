@@ -28,7 +28,7 @@ Partial Class frmOptions
             Dim newShortcut As New ShellShortcut(Prikaz)
 
             With newShortcut
-                .Path = appCesta
+                .Path = Program
                 .WindowStyle = ProcessWindowStyle.Hidden
                 .Description = "SeltaVik is second StartMenu."
                 .WorkingDirectory = appCesta
@@ -379,7 +379,7 @@ Partial Class frmOptions
     End Function
     Private Function ImportNEWzjs() As Boolean
 
-        Dim xmlName As String = datCesta & User & "progs.xml"
+        Dim xmlName As String = datCesta & User & "progs.sxml"
 
         Dim ofdOptions As New OpenFileDialog
         With ofdOptions
@@ -428,7 +428,7 @@ Partial Class frmOptions
         timImport.Enabled = True
 
         loadImport()
-        cboImport.SelectedIndex = 1
+        cboImport.SelectedIndex = cboImport.FindString(" 2.")
         Return True
     End Function
     Private Function ImportDesktop() As Boolean

@@ -70,6 +70,7 @@ Partial Class frmOptions
             tFTP.CloseConnection()
             onoff(True)
         Catch ex As Exception
+            tFTP.CloseConnection()
             onoff(True)
             MessageBox.Show(ex.Message, fTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -245,14 +246,16 @@ Partial Class frmOptions
                     tabNew.datum = DateTime.ParseExact(xPom, xFormat, Globalization.DateTimeFormatInfo.InvariantInfo)
                     tabNew.os = xDat.Substring(xDat.IndexOf("-") + 1, xDat.Length - xDat.IndexOf("-") - 1)
                 Catch ex As Exception
+                    ' A line that cannot be read is shown and left out.
                     MessageBox.Show(ex.Message, "Sub loadLogs", MessageBoxButtons.OK)
+                    Continue While
                 End Try
                 ' Rows are keyed by time, so a line whose time is already stored is dropped and
                 ' rereading a log adds no duplicates.
                 If dsLogs.tabLogs.FindBydatum(tabNew.datum) Is Nothing Then
                     dsLogs.tabLogs.AddtabLogsRow(tabNew)
-                    ' Keeps the history near 60 rows.
-                    If dsLogs.tabLogs.Rows.Count > 60 Then dsLogs.tabLogs.Rows(1).Delete()
+                    ' Keeps the history at 60 rows by deleting the oldest.
+                    If dsLogs.tabLogs.Rows.Count > 60 Then dsLogs.tabLogs.Rows(0).Delete()
                 End If
             End While
             FileClose(5)

@@ -947,7 +947,7 @@ Partial Class frmOptions
         '
         Me.nudFTPport.BackColor = System.Drawing.Color.White
         Me.nudFTPport.Location = New System.Drawing.Point(113, 140)
-        Me.nudFTPport.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
+        Me.nudFTPport.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
         Me.nudFTPport.Name = "nudFTPport"
         Me.nudFTPport.Size = New System.Drawing.Size(39, 20)
         Me.nudFTPport.TabIndex = 26

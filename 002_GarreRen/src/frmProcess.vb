@@ -104,6 +104,7 @@ Public Class frmProcess
                 End Try
                 If Not IsNothing(lvwItem) Then lvwProcess.Items.Add(lvwItem)
             End If
+            Task.Dispose()
         Next
     End Sub
 

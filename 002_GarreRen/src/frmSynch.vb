@@ -358,29 +358,30 @@ Public Class frmSynch
                         FileCopy(SzjsSor, ThreadTask)
                         KillFile(sTarget, False, False)
                         KillFile(SzjsSor, False, False)
-                        Dim fileLocal As New System.IO.FileInfo(ThreadTask)
-                        If fileLocal.Exists Then
-                            ThreadDone = True
-                            'Write or read synchronization date
-                            If IsNothing(dsSynch.dtSynch.FindBySoubor(sName)) Then
-                                ' Today has no time of day, so Hour is 0 and this is midnight of
-                                ' the current date.
-                                Dim dateSynch As New DateTime(Today.Year, Today.Month, Today.Day, Today.Hour, 0, 0)
-                                dsSynch.dtSynch.AdddtSynchRow(sName, dateSynch)
-                                fileLocal.LastWriteTime = dateSynch
-                            Else
-                                ' The file gets the recorded synch date as its write time, so the
-                                ' next comparison in proLoadState finds it equal and shows it
-                                ' synchronized.
-                                fileLocal.LastWriteTime = dsSynch.dtSynch.FindBySoubor(sName).Datum
-                            End If
-                        End If
+                        ThreadDone = New System.IO.FileInfo(ThreadTask).Exists
                     End If
                 End If
             End If
         ElseIf Not ThreadDone Then
             ' Reached whenever GetFile fails, encrypted or not; the name is shown without ".szjs".
             MessageBox.Show(If(bLge, "Vzdálený soubor ", "Remote file ") & sName.Substring(0, sName.Length - 5).ToUpper & If(bLge, " není na serveru.", " is not on server."), If(bLge, "Stáhnout", "Download"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End If
+        ' A downloaded file, decrypted or not, gets its synchronization date.
+        If ThreadDone Then
+            Dim fileLocal As New System.IO.FileInfo(ThreadTask)
+            'Write or read synchronization date
+            If IsNothing(dsSynch.dtSynch.FindBySoubor(sName)) Then
+                ' Today has no time of day, so Hour is 0 and this is midnight of
+                ' the current date.
+                Dim dateSynch As New DateTime(Today.Year, Today.Month, Today.Day, Today.Hour, 0, 0)
+                dsSynch.dtSynch.AdddtSynchRow(sName, dateSynch)
+                fileLocal.LastWriteTime = dateSynch
+            Else
+                ' The file gets the recorded synch date as its write time, so the
+                ' next comparison in proLoadState finds it equal and shows it
+                ' synchronized.
+                fileLocal.LastWriteTime = dsSynch.dtSynch.FindBySoubor(sName).Datum
+            End If
         End If
     End Sub
 #End Region

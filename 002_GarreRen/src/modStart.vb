@@ -60,7 +60,7 @@ Module modStart
         dPath = StringRemoveQuotationMarks(dPath)
         Dim saPath() As String = dPath.Split("\/".ToCharArray)
         GetName = saPath(UBound(saPath))
-        If Not dExtension Then GetName = Left(GetName, GetName.LastIndexOf(".".ToCharArray))
+        If Not dExtension And GetName.Contains(".") Then GetName = Left(GetName, GetName.LastIndexOf(".".ToCharArray))
     End Function
 
     Public Function GetFolder(ByVal dPath As String) As String
@@ -132,8 +132,7 @@ Module modStart
         Dim saOmitPatern() As String
 
         If Not File.Exists Then Return False
-        If File.Attributes = (FileAttributes.Hidden Or FileAttributes.System) Or
-           File.Attributes = (FileAttributes.Hidden Or FileAttributes.System Or FileAttributes.Archive) Then Return False
+        If (File.Attributes And (FileAttributes.Hidden Or FileAttributes.System)) = (FileAttributes.Hidden Or FileAttributes.System) Then Return False
         If File.Length > 4 * 10 ^ 8 Then Return False
 
         If sPatern <> "" Then
@@ -339,8 +338,9 @@ Module modStart
         If sEnclosure = "screen" Then
             sEnclosure = Application.StartupPath & "\ScreenShot.png"
             KillFile(sEnclosure, True)
-            GrabScreen.Save(sEnclosure, Drawing.Imaging.ImageFormat.Png)
-            GrabScreen.Dispose()
+            Dim bmpScreen As Bitmap = GrabScreen()
+            bmpScreen.Save(sEnclosure, Drawing.Imaging.ImageFormat.Png)
+            bmpScreen.Dispose()
             sSubject = IIf(bLge, "Obrazovka uživatele ", "Screen of user ") & User
         ElseIf sEnclosure <> "" Then
             sSubject = GetName(sEnclosure)

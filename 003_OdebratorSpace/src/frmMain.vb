@@ -18,7 +18,7 @@ Public Class frmMain
     Dim defVer As String
     Dim regPath As String
     Dim WinName As String
-    Dim NR As String = vbLf & vbCr
+    Dim NR As String = vbCrLf
     Dim ZJShareMem As New mySharedMemory
     Dim freeByte As Long
     Dim appByte As Long
@@ -78,8 +78,11 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The launching instance stays hidden and skips all checks.
         If Unload = True Then Me.Visible = False : Exit Sub
-        ' Ends when another process of the same name is running.
-        If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then End
+        ' Ends when another process of the same name is running; the launching instance may still
+        ' be closing, so each other one is given a few seconds to end first.
+        For Each other As Process In Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+            If other.Id <> Process.GetCurrentProcess.Id AndAlso Not other.WaitForExit(5000) Then End
+        Next
         Dim I As Integer
         Dim vInstaled As Boolean
         'verze souboru
@@ -232,8 +235,8 @@ Public Class frmMain
     Private Function getPlatform() As String
         If My.Computer.Info.OSFullName.Contains("98") Then Return "98"
         If My.Computer.Info.OSFullName.Contains("2000") Then Return "2000"
-        If My.Computer.Info.OSFullName.Contains("Me") Then Return "Me"
         If My.Computer.Info.OSFullName.Contains("XP") Then Return "XP"
+        If My.Computer.Info.OSFullName.Contains("Me") Then Return "Me"
         If My.Computer.Info.OSFullName.Contains("Vista") Then Return "Vista"
         If My.Computer.Info.OSFullName.Contains("7") Then Return "7"
         Return "unknown"
@@ -440,7 +443,7 @@ Public Class frmMain
                 e.Cancel = True
             Else
                 EnableSwitch = True
-                SwitchPage(TabControl.SelectedIndex)
+                SwitchPage(e.TabPageIndex)
             End If
         End If
     End Sub
@@ -616,7 +619,8 @@ Public Class frmMain
     Private Sub bgwInstall_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwUninstall.RunWorkerCompleted
         ' Runs on the UI thread after Uninstall returns; Konec = 1 lets the window close.
         ZJShareMem.ResetMemory()
-        AddText(IIf(defLge, "Software " & appName & " byl odstraněn z Vašeho počítače.", "Software " & appName & " was removed from your computer."))
+        ' An error of the worker, which stopped the removal there, is shown instead.
+        AddText(If(e.Error IsNot Nothing, e.Error.Message, IIf(defLge, "Software " & appName & " byl odstraněn z Vašeho počítače.", "Software " & appName & " was removed from your computer.")))
         SetText(IIf(defLge, "Klikněte na tlačítko KONEC.", "Click on button END."))
         btnNext.Enabled = True
         Konec = 1
@@ -680,12 +684,12 @@ Public Class frmMain
         If IsFolder(shortDir) Then
             For I = 0 To UBound(sFiles)
                 If LCase(sFiles(I).Extension) = "exe" Then
-                    ' Index 0 maps to the appName shortcut, the last index to the Czech or English
-                    ' uninstall shortcut (whichever exists), and other executables to their own
-                    ' name.
+                    ' Index 0 maps to the appName shortcut, the uninstaller's index to the Czech or
+                    ' English uninstall shortcut (whichever exists), and other executables to their
+                    ' own name.
                     Select Case I
                         Case 0 : shortName = appName
-                        Case UBound(sFiles) : shortName = "Odebrat " & appName : If IsFile(shortDir & "\" & shortName & ".lnk") = False Then shortName = "Uninstall " & appName
+                        Case Array.FindIndex(sFiles, Function(f) f.Name = "Uninstall") : shortName = "Odebrat " & appName : If IsFile(shortDir & "\" & shortName & ".lnk") = False Then shortName = "Uninstall " & appName
                         Case Else : shortName = sFiles(I).Name
                     End Select
                     KillFile(shortDir & "\" & shortName & ".lnk")
