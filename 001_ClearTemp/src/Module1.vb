@@ -1,6 +1,4 @@
 Imports System.IO
-Imports Microsoft.Win32
-Imports System.Runtime.InteropServices
 
 Module Module1
 #Region "Language detection"
@@ -48,13 +46,13 @@ Module Module1
         ' GetLocaleInfo returns the character count including the terminating null, hence ret - 1
         ' below.
         Dim ret As Integer = GetLocaleInfo(nLocale, nLCType, Language, Len(Language))
-        Dim strLge As Boolean = IIf(Left(Language, ret - 1) = "Czech", True, False)
+        Dim systemLge As Boolean = Left(Language, ret - 1) = "Czech"
         Dim Path As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\SeltaVik"
         ' Root code 4 maps to LocalMachine. A stored value overrides the system language: "Czech"
         ' selects Czech and any other non-empty text selects English. Only a missing or empty
         ' value falls back to the system setting.
-        Dim lngLge As String = clsNGSRegistry.QueryRegValue(4, Path, "DefaultLanguage")
-        If lngLge <> "" Then Lge = If(lngLge = "Czech", True, False) Else Lge = strLge
+        Dim storedLge As String = clsNGSRegistry.QueryRegValue(4, Path, "DefaultLanguage")
+        If storedLge <> "" Then Lge = (storedLge = "Czech") Else Lge = systemLge
     End Sub
 #End Region
 
@@ -86,7 +84,6 @@ Module Module1
     End Function
 
 
-#Region "two names - same meaning"
     Public Class myFile
 
 #Region "Kontrola názvu"
@@ -277,7 +274,6 @@ Module Module1
         End Sub
 
     End Class
-#End Region
 
     Public Class myFolder
 
@@ -453,7 +449,7 @@ Module Module1
                 : Return False : End If
             ' Files over 400,000,000 bytes (about 381 MiB) are never listed, so Main never deletes
             ' them.
-            If File.Length > 400000000.0 Then : Return False : End If
+            If File.Length > 400000000 Then : Return False : End If
             Dim shodaPatern As Boolean
             Dim alternativa As String()
             If sPatern <> "" Then

@@ -22,7 +22,6 @@ Public Class clsNGSRegistry
                 GetRegKey = Registry.Users
             Case Else
                 GetRegKey = Registry.LocalMachine
-                Exit Function
         End Select
     End Function
 #End Region
@@ -159,8 +158,7 @@ Public Class clsNGSRegistry
                 QueryRegValue = ""
                 Exit Function
             End If
-            Dim sWork As String = CType(regcurkey.GetValue(strValName, objDefault), String)
-            QueryRegValue = sWork
+            QueryRegValue = regcurkey.GetValue(strValName, objDefault)
             regcurkey.Close()
             regcurkey = Nothing
         Catch
