@@ -93,7 +93,7 @@ Public Class frmMain
         'zjisteni jazyka
         WinName = getPlatform()
         ' defLge True means Czech throughout this form.
-        If autoLge Then defLge = IIf(GetLocalLge() = "Czech", True, False)
+        If autoLge Then defLge = (GetLocalLge() = "Czech")
         'reg klic
         regPath = "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & appSafeName
         txtWelcome.Text = defDir
@@ -423,11 +423,11 @@ Public Class frmMain
         ' the user's own tab clicks.
         If Not EnableSwitch Then EnableSwitch = True : TabControl.SelectedIndex = setPge
         EnableSwitch = False
-        btnBack.Visible = IIf(setPge = 0 Or setPge = 3, False, True)
+        btnBack.Visible = Not (setPge = 0 Or setPge = 3)
         btnNext.Text = IIf(setPge = 2, lInstall, IIf(setPge = 3, lFinish, lNext))
-        btnNext.Enabled = IIf(setPge = 3, False, True)
+        btnNext.Enabled = (setPge <> 3)
         ' Without admin rights, Next shows only on the language page.
-        btnNext.Visible = IIf(DisableSwitch, IIf(setPge = 0, True, False), True)
+        btnNext.Visible = Not DisableSwitch Or setPge = 0
         If setPge = 3 Then
             ' -1 makes FormClosing cancel every close without asking, until the worker completes
             ' and sets 1.
@@ -613,10 +613,10 @@ Public Class frmMain
         Dim worker As BackgroundWorker = CType(sender, BackgroundWorker)
         Uninstall(worker, e)
     End Sub
-    Private Sub bgwInstall_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bgwUninstall.ProgressChanged
+    Private Sub bgwUninstall_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bgwUninstall.ProgressChanged
         pgbInstall.Value = e.ProgressPercentage
     End Sub
-    Private Sub bgwInstall_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwUninstall.RunWorkerCompleted
+    Private Sub bgwUninstall_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwUninstall.RunWorkerCompleted
         ' Runs on the UI thread after Uninstall returns; Konec = 1 lets the window close.
         ZJShareMem.ResetMemory()
         ' An error of the worker, which stopped the removal there, is shown instead.
@@ -648,7 +648,7 @@ Public Class frmMain
         For Each SrcFile As mySourceFiles In sFiles
             JobLeft = IsFile(SrcFile.Destination)
             ' Files directly in the System folder are never deleted.
-            If JobLeft Then JobLeft = IIf(GetFolder(SrcFile.Destination) = Environment.GetFolderPath(Environment.SpecialFolder.System), False, True)
+            If JobLeft Then JobLeft = (GetFolder(SrcFile.Destination) <> Environment.GetFolderPath(Environment.SpecialFolder.System))
             ' Database files are deleted only when chkRemove is checked; otherwise their path is
             ' reported.
             If JobLeft = True And SrcFile.Database = True Then
@@ -712,9 +712,9 @@ Public Class frmMain
         Dim regArray As String()
         ' RegExtensions is a semicolon-separated list; each entry is unregistered for appSafeName.
         regArray = Split(RegExtensions, ";")
-        Dim Registry As String
-        For Each Registry In regArray
-            clsNGSRegistry.UnregFileType(Registry, appSafeName)
+        Dim Extension As String
+        For Each Extension In regArray
+            clsNGSRegistry.UnregFileType(Extension, appSafeName)
         Next
     End Sub
 #End Region
