@@ -38,7 +38,7 @@ Public Class RuleTests
             Dim ftp As New KFTP
             Assert.False(ftp.ConnectToServer("127.0.0.1", server.Port, KFTP.ConnectionModes.Passive, "tester", "wrong"))
             ftp.CloseConnection()
-            Assert.True(ftp.ConnectToServer("127.0.0.1", server.Port, KFTP.ConnectionModes.FTP_ACTIVE, "tester", "secret"))
+            Assert.True(ftp.ConnectToServer("127.0.0.1", server.Port, KFTP.ConnectionModes.Active, "tester", "secret"))
             Assert.False(ftp.SetWorkingDir("missing"))
             Assert.True(ftp.SetWorkingDir("in"))
             Assert.True(ftp.PutFile(local, "a.txt.szjs"))

@@ -150,7 +150,7 @@ Public Class SeltaVikTests
         Try
             Install()
             frmOptions.Show()
-            Raise(frmOptions.ListBox3, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Alt Or Keys.K))
+            Raise(frmOptions.lstStartKey, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Alt Or Keys.K))
             Assert.Equal(KeyDataToString(Keys.Control Or Keys.Alt Or Keys.K), frmOptions.lblStartKey.Text)
             frmOptions.cmdSave.PerformClick()
             Assert.Equal(CInt(Keys.Control Or Keys.Alt Or Keys.K), drOpt.startkey)
@@ -158,7 +158,7 @@ Public Class SeltaVikTests
             Assert.False(NativeMethods.RegisterHotKey(taken, 1, 2 Or 1, Keys.K), "the new key is held")
             Assert.True(NativeMethods.RegisterHotKey(taken, 2, 1 Or 4, Keys.J))
             frmOptions.Show()
-            Raise(frmOptions.ListBox3, "OnKeyDown", New KeyEventArgs(Keys.Alt Or Keys.Shift Or Keys.J))
+            Raise(frmOptions.lstStartKey, "OnKeyDown", New KeyEventArgs(Keys.Alt Or Keys.Shift Or Keys.J))
             frmOptions.cmdSave.PerformClick()
             Assert.Equal(Color.Red, frmOptions.lblStartKey.ForeColor)
             Assert.True(frmOptions.Visible)

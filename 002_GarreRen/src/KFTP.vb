@@ -9,8 +9,6 @@ Public Class KFTP
     Public Enum ConnectionModes
         Passive = 0
         Active = 1
-        FTP_PASSIVE = Passive
-        FTP_ACTIVE = Active
     End Enum
 
     ''' <summary>

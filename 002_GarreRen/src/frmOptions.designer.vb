@@ -49,15 +49,15 @@ Partial Class frmOptions
         Me.lblStartKey = New System.Windows.Forms.Label()
         Me.lblStartHot = New System.Windows.Forms.Label()
         Me.lblStart = New System.Windows.Forms.Label()
-        Me.ListBox3 = New System.Windows.Forms.ListBox()
+        Me.lstStartKey = New System.Windows.Forms.ListBox()
         Me.lblCalcKey = New System.Windows.Forms.Label()
         Me.lblCalcHot = New System.Windows.Forms.Label()
         Me.lblCalc = New System.Windows.Forms.Label()
-        Me.ListBox2 = New System.Windows.Forms.ListBox()
+        Me.lstCalcKey = New System.Windows.Forms.ListBox()
         Me.lblAlarmKey = New System.Windows.Forms.Label()
         Me.lblAlarmHot = New System.Windows.Forms.Label()
         Me.lblAlarm = New System.Windows.Forms.Label()
-        Me.ListBox1 = New System.Windows.Forms.ListBox()
+        Me.lstAlarmKey = New System.Windows.Forms.ListBox()
         Me.lblHotkey = New System.Windows.Forms.Label()
         Me.tbpImport = New System.Windows.Forms.TabPage()
         Me.cbxActivation = New System.Windows.Forms.ComboBox()
@@ -552,15 +552,15 @@ Partial Class frmOptions
         Me.tbpHotkey.Controls.Add(Me.lblStartKey)
         Me.tbpHotkey.Controls.Add(Me.lblStartHot)
         Me.tbpHotkey.Controls.Add(Me.lblStart)
-        Me.tbpHotkey.Controls.Add(Me.ListBox3)
+        Me.tbpHotkey.Controls.Add(Me.lstStartKey)
         Me.tbpHotkey.Controls.Add(Me.lblCalcKey)
         Me.tbpHotkey.Controls.Add(Me.lblCalcHot)
         Me.tbpHotkey.Controls.Add(Me.lblCalc)
-        Me.tbpHotkey.Controls.Add(Me.ListBox2)
+        Me.tbpHotkey.Controls.Add(Me.lstCalcKey)
         Me.tbpHotkey.Controls.Add(Me.lblAlarmKey)
         Me.tbpHotkey.Controls.Add(Me.lblAlarmHot)
         Me.tbpHotkey.Controls.Add(Me.lblAlarm)
-        Me.tbpHotkey.Controls.Add(Me.ListBox1)
+        Me.tbpHotkey.Controls.Add(Me.lstAlarmKey)
         Me.tbpHotkey.Controls.Add(Me.lblHotkey)
         Me.tbpHotkey.Location = New System.Drawing.Point(4, 22)
         Me.tbpHotkey.Name = "tbpHotkey"
@@ -610,15 +610,15 @@ Partial Class frmOptions
         Me.lblStart.Text = "SeltaVik"
         Me.lblStart.TextAlign = System.Drawing.ContentAlignment.BottomLeft
         '
-        'ListBox3
+        'lstStartKey
         '
-        Me.ListBox3.BackColor = System.Drawing.Color.GhostWhite
-        Me.ListBox3.FormattingEnabled = true
-        Me.ListBox3.Location = New System.Drawing.Point(34, 123)
-        Me.ListBox3.Name = "ListBox3"
-        Me.ListBox3.Size = New System.Drawing.Size(354, 30)
-        Me.ListBox3.TabIndex = 42
-        Me.ListBox3.Tag = "3"
+        Me.lstStartKey.BackColor = System.Drawing.Color.GhostWhite
+        Me.lstStartKey.FormattingEnabled = true
+        Me.lstStartKey.Location = New System.Drawing.Point(34, 123)
+        Me.lstStartKey.Name = "lstStartKey"
+        Me.lstStartKey.Size = New System.Drawing.Size(354, 30)
+        Me.lstStartKey.TabIndex = 42
+        Me.lstStartKey.Tag = "3"
         '
         'lblCalcKey
         '
@@ -662,15 +662,15 @@ Partial Class frmOptions
         Me.lblCalc.Text = "Calculator"
         Me.lblCalc.TextAlign = System.Drawing.ContentAlignment.BottomLeft
         '
-        'ListBox2
+        'lstCalcKey
         '
-        Me.ListBox2.BackColor = System.Drawing.Color.GhostWhite
-        Me.ListBox2.FormattingEnabled = true
-        Me.ListBox2.Location = New System.Drawing.Point(34, 87)
-        Me.ListBox2.Name = "ListBox2"
-        Me.ListBox2.Size = New System.Drawing.Size(354, 30)
-        Me.ListBox2.TabIndex = 41
-        Me.ListBox2.Tag = "2"
+        Me.lstCalcKey.BackColor = System.Drawing.Color.GhostWhite
+        Me.lstCalcKey.FormattingEnabled = true
+        Me.lstCalcKey.Location = New System.Drawing.Point(34, 87)
+        Me.lstCalcKey.Name = "lstCalcKey"
+        Me.lstCalcKey.Size = New System.Drawing.Size(354, 30)
+        Me.lstCalcKey.TabIndex = 41
+        Me.lstCalcKey.Tag = "2"
         '
         'lblAlarmKey
         '
@@ -714,15 +714,15 @@ Partial Class frmOptions
         Me.lblAlarm.Text = "AlarmClock"
         Me.lblAlarm.TextAlign = System.Drawing.ContentAlignment.BottomLeft
         '
-        'ListBox1
+        'lstAlarmKey
         '
-        Me.ListBox1.BackColor = System.Drawing.Color.GhostWhite
-        Me.ListBox1.FormattingEnabled = true
-        Me.ListBox1.Location = New System.Drawing.Point(34, 52)
-        Me.ListBox1.Name = "ListBox1"
-        Me.ListBox1.Size = New System.Drawing.Size(354, 30)
-        Me.ListBox1.TabIndex = 37
-        Me.ListBox1.Tag = "1"
+        Me.lstAlarmKey.BackColor = System.Drawing.Color.GhostWhite
+        Me.lstAlarmKey.FormattingEnabled = true
+        Me.lstAlarmKey.Location = New System.Drawing.Point(34, 52)
+        Me.lstAlarmKey.Name = "lstAlarmKey"
+        Me.lstAlarmKey.Size = New System.Drawing.Size(354, 30)
+        Me.lstAlarmKey.TabIndex = 37
+        Me.lstAlarmKey.Tag = "1"
         '
         'lblHotkey
         '

@@ -541,9 +541,9 @@ Public Class frmSynch
 
     Private Sub proRename()
         Dim itmTT As ListViewItem = lvwSynch.SelectedItems(0)                           'Selected Item
-        Dim dateItem As setProgs.tableSynchRow = getRow(itmTT.ToolTipText)              'Selectd Row
-        Dim sFolder As String = GetFolder(dateItem.file)                                'Folder
-        Dim sName As String = GetName(dateItem.file, True)                              'File Name
+        Dim trSynch As setProgs.tableSynchRow = getRow(itmTT.ToolTipText)               'Selectd Row
+        Dim sFolder As String = GetFolder(trSynch.file)                                 'Folder
+        Dim sName As String = GetName(trSynch.file, True)                               'File Name
         Dim frmDlg As FolderBrowserDialog = New FolderBrowserDialog                     'Dialog Box
         Dim sFileNew As String                                                          'New File
 
@@ -551,7 +551,7 @@ Public Class frmSynch
             .ShowNewFolderButton = False
             'Verify Select
             If IsFolder(sFolder) Then .SelectedPath = sFolder
-            .Description = If(bLge, "Vyberte novou cestu k souboru:", "Select new path to file:") & NR & dateItem.file.ToLower
+            .Description = If(bLge, "Vyberte novou cestu k souboru:", "Select new path to file:") & NR & trSynch.file.ToLower
         End With
         If frmDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Only the folder changes; the file name stays, since the server copy is found by
@@ -563,7 +563,7 @@ Public Class frmSynch
             itmTT.Text = getStatus("change")
             itmTT.ImageKey = getImageKey(itmTT.Text)
             itmTT.Checked = True
-            dateItem.file = sFileNew
+            trSynch.file = sFileNew
         End If
     End Sub
 
@@ -928,7 +928,7 @@ Public Class frmSynch
     End Sub
 
     'Výpnutí TipTool
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timTTip.Tick
+    Private Sub timTTip_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timTTip.Tick
         ' Hides the path tooltip 3 seconds after it appeared.
         timTTip.Enabled = False
         ToolTip1.RemoveAll()

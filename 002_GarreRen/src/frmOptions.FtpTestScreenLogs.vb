@@ -24,7 +24,7 @@ Partial Class frmOptions
         onoff(False)
         Dim tFTP As New KFTP
         Try
-            If tFTP.ConnectToServer(txtFTP.Text, nudFTPport.Value, If(cboType.SelectedIndex = 1, KFTP.ConnectionModes.FTP_ACTIVE, KFTP.ConnectionModes.FTP_PASSIVE), txtUser.Text, mtbPass.Text) Then
+            If tFTP.ConnectToServer(txtFTP.Text, nudFTPport.Value, If(cboType.SelectedIndex = 1, KFTP.ConnectionModes.Active, KFTP.ConnectionModes.Passive), txtUser.Text, mtbPass.Text) Then
                 For Each sFolder As String In aPath
                     ' Empty segments from leading, trailing or doubled slashes are skipped, as is
                     ' a segment equal to the server name, so a path that starts with the host
@@ -194,7 +194,7 @@ Partial Class frmOptions
     End Sub
 
     Private Sub lvwResolut_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvwResolut.SelectedIndexChanged
-        Dim bEnabled As Boolean = IIf(lvwResolut.SelectedItems.Count = 0, False, True)
+        Dim bEnabled As Boolean = lvwResolut.SelectedItems.Count <> 0
         btnRemove.Enabled = bEnabled
         btnChange.Enabled = bEnabled
         If bEnabled Then

@@ -57,12 +57,12 @@ Partial Friend Class frmOptions
     Public WithEvents lblStartHot As System.Windows.Forms.Label
     Public WithEvents lblCalcKey As System.Windows.Forms.Label
     Public WithEvents lblCalcHot As System.Windows.Forms.Label
-    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
-    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents lstAlarmKey As System.Windows.Forms.ListBox
+    Friend WithEvents lstCalcKey As System.Windows.Forms.ListBox
     Public WithEvents lblAlarmKey As System.Windows.Forms.Label
     Public WithEvents lblAlarmHot As System.Windows.Forms.Label
     Public WithEvents lblAlarm As System.Windows.Forms.Label
-    Friend WithEvents ListBox3 As System.Windows.Forms.ListBox
+    Friend WithEvents lstStartKey As System.Windows.Forms.ListBox
     Public WithEvents lblImport As System.Windows.Forms.Label
     Friend WithEvents cboImport As System.Windows.Forms.ComboBox
     Public WithEvents btnImport As System.Windows.Forms.Button

@@ -192,7 +192,7 @@ Partial Class frmOptions
         activateHotkey()
         frmMain.doHotKeys(False, True)
     End Sub
-    Private Sub ListBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBox1.KeyDown, ListBox2.KeyDown, ListBox3.KeyDown
+    Private Sub lstHotkey_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstAlarmKey.KeyDown, lstCalcKey.KeyDown, lstStartKey.KeyDown
 
         Dim lst As ListBox = CType(sender, ListBox)
         Dim KeysConv As New KeysConverter
@@ -231,7 +231,7 @@ Partial Class frmOptions
         End Select
 
     End Sub
-    Private Sub ListBox1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.MouseEnter, ListBox2.MouseEnter, ListBox3.MouseEnter
+    Private Sub lstHotkey_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstAlarmKey.MouseEnter, lstCalcKey.MouseEnter, lstStartKey.MouseEnter
         Dim lbx As ListBox = sender
         ' Focus on hover lets KeyDown reach the list box without a click.
         lbx.Focus()
