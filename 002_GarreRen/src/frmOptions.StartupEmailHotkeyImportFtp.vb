@@ -10,14 +10,14 @@ Partial Class frmOptions
     ''' </summary>
     Private Sub autostart()
         Dim Program As String = appCesta & "SeltaVik.exe"
-        Dim Prikaz As String = Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\SeltaVik.lnk"
+        Dim StartupLink As String = Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\SeltaVik.lnk"
 
         ' Only one form of registration is created at a time, so only the registry value or the
         ' shortcut is removed.
         If clsNGSRegistry.QueryRegValue(2, RegPath, "SeltaVik", "") <> "" Then
             clsNGSRegistry.DeleteValue(2, RegPath, "SeltaVik")
         Else
-            KillFile(Prikaz, True, False)
+            KillFile(StartupLink, True, False)
         End If
 
         If Not (drOpt.autostart) Then Exit Sub
@@ -25,7 +25,7 @@ Partial Class frmOptions
         Try
             clsNGSRegistry.CreateValue(2, RegPath, "SeltaVik", Program)
         Catch
-            Dim newShortcut As New ShellShortcut(Prikaz)
+            Dim newShortcut As New ShellShortcut(StartupLink)
 
             With newShortcut
                 .Path = Program
@@ -248,9 +248,9 @@ Partial Class frmOptions
     Private Sub btnExport_Click(ByVal sender As System.Object, _
                                 ByVal e As System.EventArgs) Handles btnExport.Click
 
-        Dim ofdImp As New FolderBrowserDialog
+        Dim fbdExport As New FolderBrowserDialog
 
-        With ofdImp
+        With fbdExport
             .Description = IIf(bLge, "Vyberte adresář pro vyexportování menu SeltaVik", _
           "Select folder to export SeltaVik menu")
 
@@ -258,16 +258,16 @@ Partial Class frmOptions
             .ShowNewFolderButton = False
             If .ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
 
-            Dim zipName As String = .SelectedPath & "\" _
+            Dim exportName As String = .SelectedPath & "\" _
                 & UCase(User) & "progs.sxml"
 
             ' An existing export is never overwritten.
-            If IsFile(zipName) Then _
+            If IsFile(exportName) Then _
                 MessageBox.Show(IIf(bLge, "Ve vybrané složce již soubor existuje.", _
                 "In selected folder file already exists."), "SeltaVik menu export", MessageBoxButtons.OK, _
                 MessageBoxIcon.Information) : Exit Sub
 
-            FileCopy(datCesta & UCase(User) & "progs.sxml", zipName)
+            FileCopy(datCesta & UCase(User) & "progs.sxml", exportName)
             btnExport.Enabled = False
         End With
     End Sub
@@ -365,10 +365,10 @@ Partial Class frmOptions
         ' With a Nothing key the call returns all key names of the section, separated by null
         ' characters, within 255 characters.
         Dim i As Integer = GetPrivateProfileString("Program", Nothing, "", result, 255, FilePath)
-        For Each Keys As String In result.Split(ChrW(0))
-            If Keys <> "" Then
+        For Each Key As String In result.Split(ChrW(0))
+            If Key <> "" Then
                 Dim result2 As String = New [String](ChrW(0), 255)
-                i = GetPrivateProfileString("Program", Keys, "", result2, 255, FilePath)
+                i = GetPrivateProfileString("Program", Key, "", result2, 255, FilePath)
                 ' i is the returned length. It cuts off the null padding of the buffer.
                 arrFiles.Add(Strings.Left(result2, i))
             End If
@@ -500,10 +500,10 @@ Partial Class frmOptions
         Dim result As String = New [String](ChrW(0), 255)
         ' A missing count defaults to "0", so the loop does not run.
         Dim i As Integer = GetPrivateProfileString("Buttonbar", "Buttoncount", "0", result, 255, FilePath)
-        Dim BUTT As Integer = Strings.Left(result, i)
-        For Keys As Integer = 1 To BUTT
+        Dim ButtonCount As Integer = Strings.Left(result, i)
+        For iButton As Integer = 1 To ButtonCount
             result = New [String](ChrW(0), 255)
-            i = GetPrivateProfileString("Buttonbar", "button" & Keys, "", result, 255, FilePath)
+            i = GetPrivateProfileString("Buttonbar", "button" & iButton, "", result, 255, FilePath)
             arrFiles.Add(Strings.Left(result, i))
         Next
 

@@ -185,12 +185,12 @@ Partial Friend Class frmOptions
 
   Private Sub lblLic_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblLic.Click
     Dim s = Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream("GarreRen.License" & IIf(bLge, "CZ", "EN") & ".txt")
-    Dim sb = New BinaryReader(s).ReadBytes(s.Length)
+    Dim bytes = New BinaryReader(s).ReadBytes(s.Length)
     s.Close()
     Dim frm As New frmReport
     With frm
       .SetText = "License"
-      .ReportList = BytesToString(sb)
+      .ReportList = BytesToString(bytes)
       .ShowDialog(Me)
     End With
   End Sub
