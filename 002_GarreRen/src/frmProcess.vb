@@ -92,7 +92,7 @@ Public Class frmProcess
         Dim lvwItem As ListViewItem
         For Each Task As Process In pListe
             If Not Task.MainWindowTitle = "" Then
-                lvwItem = New ListViewItem(CType(Task.Id.ToString, String))
+                lvwItem = New ListViewItem(Task.Id.ToString)
                 ' Reading PriorityClass can throw for processes the user may not open or that have
                 ' exited; such rows are dropped.
                 Try
